@@ -67,12 +67,11 @@ Public Class Form1
         Dim objApp
         Try
             objApp = CreateObject("Outlook.Application")
-            ' Any exception from readdir also lands in this Catch and ends the program.
-            readdir()
         Catch
             MsgBox("Microsoft Outlook is not installed on this computer!", MsgBoxStyle.Information, "Outlook Installed")
             End
         End Try
+        readdir()
 
     End Sub
     Private Sub SaveFile()
